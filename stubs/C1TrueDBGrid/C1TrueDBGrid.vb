@@ -75,6 +75,10 @@ Namespace C1.Win.C1TrueDBGrid
             End Get
             Set(ByVal value As String)
                 Columna.DefaultCellStyle.Format = value
+                ' A column sized to its contents is sized again to the texts in the new format.
+                If Columna.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells Then
+                    Columna.DataGridView.AutoResizeColumn(Columna.Index, DataGridViewAutoSizeColumnMode.AllCells)
+                End If
             End Set
         End Property
 
@@ -101,9 +105,9 @@ Namespace C1.Win.C1TrueDBGrid
             End Set
         End Property
 
-        ''' <summary>Sizes the column to its header and cell contents.</summary>
+        ''' <summary>Sizes the column to its header and cell contents, and keeps it so when they change.</summary>
         Public Sub AutoSize()
-            Columna.DataGridView.AutoResizeColumn(Columna.Index, DataGridViewAutoSizeColumnMode.AllCells)
+            Columna.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
         End Sub
     End Class
 
@@ -189,6 +193,12 @@ Namespace C1.Win.C1TrueDBGrid
 
         Public Sub ExpandGroupRow(ByVal Row As Integer, ByVal Expand As Boolean)
         End Sub
+
+        ''' <summary>Enter leaves the current row where it is, so KeyDown handlers read the row chosen.</summary>
+        Protected Overrides Function ProcessDataGridViewKey(ByVal e As KeyEventArgs) As Boolean
+            If e.KeyCode = Keys.Enter Then Return True
+            Return MyBase.ProcessDataGridViewKey(e)
+        End Function
 
         Protected Overrides Sub OnCurrentCellChanged(ByVal e As EventArgs)
             MyBase.OnCurrentCellChanged(e)
