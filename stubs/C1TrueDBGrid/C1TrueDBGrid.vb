@@ -60,7 +60,9 @@ Namespace C1.Win.C1TrueDBGrid
 
     ''' <summary>A data column of the grid: its cell texts, display format and group settings.</summary>
     Public Class C1DataColumn
-        Private ReadOnly Columna As DataGridViewColumn
+        Friend ReadOnly Columna As DataGridViewColumn
+        ' Set once C1DisplayColumn.AutoSize has sized the column to its contents.
+        Friend Ajustada As Boolean
 
         Public ReadOnly Property GroupInfo As New GroupInfoSettings
         Public Property Aggregate As AggregateEnum
@@ -76,7 +78,7 @@ Namespace C1.Win.C1TrueDBGrid
             Set(ByVal value As String)
                 Columna.DefaultCellStyle.Format = value
                 ' A column sized to its contents is sized again to the texts in the new format.
-                If Columna.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells Then
+                If Ajustada Then
                     Columna.DataGridView.AutoResizeColumn(Columna.Index, DataGridViewAutoSizeColumnMode.AllCells)
                 End If
             End Set
@@ -90,39 +92,40 @@ Namespace C1.Win.C1TrueDBGrid
 
     ''' <summary>How a column shows in a split.</summary>
     Public Class C1DisplayColumn
-        Private ReadOnly Columna As DataGridViewColumn
+        Private ReadOnly Columna As C1DataColumn
 
-        Friend Sub New(ByVal Columna As DataGridViewColumn)
+        Friend Sub New(ByVal Columna As C1DataColumn)
             Me.Columna = Columna
         End Sub
 
         Public Property Visible As Boolean
             Get
-                Return Columna.Visible
+                Return Columna.Columna.Visible
             End Get
             Set(ByVal value As Boolean)
-                Columna.Visible = value
+                Columna.Columna.Visible = value
             End Set
         End Property
 
-        ''' <summary>Sizes the column to its header and cell contents, and keeps it so when they change.</summary>
+        ''' <summary>Sizes the column to its header and cell contents.</summary>
         Public Sub AutoSize()
-            Columna.AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
+            Columna.Columna.DataGridView.AutoResizeColumn(Columna.Columna.Index, DataGridViewAutoSizeColumnMode.AllCells)
+            Columna.Ajustada = True
         End Sub
     End Class
 
     Public Class Split
-        Private ReadOnly Grid As DataGridView
+        Private ReadOnly Grid As C1TrueDBGrid
 
-        Friend Sub New(ByVal Grid As DataGridView)
+        Friend Sub New(ByVal Grid As C1TrueDBGrid)
             Me.Grid = Grid
         End Sub
 
         Public ReadOnly Property DisplayColumns As List(Of C1DisplayColumn)
             Get
                 Dim Lista As New List(Of C1DisplayColumn)
-                For Each Columna As DataGridViewColumn In Grid.Columns
-                    Lista.Add(New C1DisplayColumn(Columna))
+                For Indice As Integer = 0 To Grid.ColumnCount - 1
+                    Lista.Add(New C1DisplayColumn(Grid.Columns(Indice)))
                 Next
                 Return Lista
             End Get

@@ -24,6 +24,22 @@ Module Ayuda
         Return Ingreso
     End Function
 
+    ''' <summary>Opens a query window from the menu item VO0, signed in as a user granted it.</summary>
+    Function AbrirConsulta() As lanraVan.frmConArticulos
+        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.InvariantCulture
+        Ingresar("ana", "ana123").Dispose()
+        Dim Menu = lanraVan.My.Forms.frmMenu
+        CType(Menu.ConsultasMenu.DropDownItems(0), ToolStripMenuItem).DropDownItems(0).PerformClick()
+        Application.DoEvents()
+        Return CType(Menu.MdiChildren.Last(), lanraVan.frmConArticulos)
+    End Function
+
+    ''' <summary>A key pressed in the control, as its KeyDown handlers get it.</summary>
+    Sub Tecla(ByVal Control As Control, ByVal Key As Keys)
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Control, {New KeyEventArgs(Key)})
+        Application.DoEvents()
+    End Sub
+
     ''' <summary>Runs Accion and returns the text of the message box it opens, which is closed.</summary>
     Function Mensaje(ByVal Accion As Action) As String
         Dim Texto As String = Nothing

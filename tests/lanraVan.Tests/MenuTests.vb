@@ -35,4 +35,28 @@ Public Class MenuTests
         Assert.Equal(Abiertas, Menu.MdiChildren.Length)
     End Sub
 
+    <Fact>
+    Public Sub VentanasOrdenaListaYCierraLasConsultas()
+        Dim Primera = AbrirConsulta()
+        Dim Segunda = AbrirConsulta()
+        Dim Menu = lanraVan.My.Forms.frmMenu
+
+        Menu.CascadeToolStripMenuItem.PerformClick()
+        Assert.NotEqual(Primera.Left, Segunda.Left)
+        Assert.NotEqual(Primera.Top, Segunda.Top)
+        Menu.TileVerticalToolStripMenuItem.PerformClick()
+        Assert.Equal(Primera.Top, Segunda.Top)
+        Assert.NotEqual(Primera.Left, Segunda.Left)
+        Menu.TileHorizontalToolStripMenuItem.PerformClick()
+        Assert.Equal(Primera.Left, Segunda.Left)
+        Assert.NotEqual(Primera.Top, Segunda.Top)
+
+        Menu.WindowsMenu.ShowDropDown()
+        Assert.Equal(2, Menu.WindowsMenu.DropDownItems.Cast(Of ToolStripItem)().Count(Function(Item) Item.Text.EndsWith(Primera.Text) OrElse Item.Text.EndsWith(Segunda.Text)))
+        Menu.WindowsMenu.HideDropDown()
+
+        Menu.CloseAllToolStripMenuItem.PerformClick()
+        Assert.Empty(Menu.MdiChildren)
+    End Sub
+
 End Class
