@@ -71,6 +71,12 @@ Public Module Servicio
         Return Datos.Tables(Tabla).Rows.Cast(Of DataRow)()
     End Function
 
+    ''' <summary>One row whose column 0 is "" when Permitido, else the message for the user.</summary>
+    Private Sub Aviso(ByVal Tabla As DataTable, ByVal Permitido As Boolean, ByVal Mensaje As String)
+        Tabla.Columns.Add("Mensaje")
+        Tabla.Rows.Add(If(Permitido, "", Mensaje))
+    End Sub
+
     ''' <summary>The table tblWS that answers the operation, its parameters the child elements.</summary>
     Private Function Responder(ByVal Operacion As XmlElement) As DataTable
         Dim Parametro = Function(Nombre As String) If(Operacion(Nombre, ServicioNs)?.InnerText, "")
@@ -94,12 +100,7 @@ Public Module Servicio
                 Next
 
             Case "wsGetUsuarios/"
-                Tabla.Columns.Add("Mensaje")
-                If Filas("Usuario").Any(Function(f) CStr(f("IdUsuario")) = Parametro("IdUsuario") AndAlso CStr(f("Clave")) = Parametro("Clave")) Then
-                    Tabla.Rows.Add("")
-                Else
-                    Tabla.Rows.Add("Usuario o clave incorrectos")
-                End If
+                Aviso(Tabla, Filas("Usuario").Any(Function(f) CStr(f("IdUsuario")) = Parametro("IdUsuario") AndAlso CStr(f("Clave")) = Parametro("Clave")), "Usuario o clave incorrectos")
 
             Case "wsGetMenu/01"
                 Tabla.Columns.Add("IdGrupo")
@@ -117,12 +118,7 @@ Public Module Servicio
                 Next
 
             Case "wsGetPermisos/"
-                Tabla.Columns.Add("Mensaje")
-                If Filas("Permiso").Any(Function(f) CStr(f("IdUsuario")) = Parametro("IdUsuario") AndAlso CStr(f("IdOpcion")) = Parametro("IdMenu")) Then
-                    Tabla.Rows.Add("")
-                Else
-                    Tabla.Rows.Add("El usuario no tiene acceso a esta opcion")
-                End If
+                Aviso(Tabla, Filas("Permiso").Any(Function(f) CStr(f("IdUsuario")) = Parametro("IdUsuario") AndAlso CStr(f("IdOpcion")) = Parametro("IdMenu")), "El usuario no tiene acceso a esta opcion")
 
             Case "wsGetArticulos/31"
                 Tabla.Columns.Add("IdArticulo")
