@@ -36,13 +36,17 @@ Public Class ConArticulosTests
         End Using
     End Sub
 
+    Private Shared Sub MostrarPresentaciones(ByVal Consulta As lanraVan.frmConArticulos)
+        Consulta.txtConsulta.Text = "aceite"
+        Tecla(Consulta.txtConsulta, Keys.Enter)
+        Tecla(Consulta.txtConsulta, Keys.Down)
+        Tecla(Consulta.tdbgArticulos, Keys.Enter)
+    End Sub
+
     <Fact>
     Public Sub EnterEnUnArticuloMuestraSusPresentacionesYEscapeVuelveALaBusqueda()
         Using Consulta = AbrirConsulta()
-            Consulta.txtConsulta.Text = "aceite"
-            Tecla(Consulta.txtConsulta, Keys.Enter)
-            Tecla(Consulta.txtConsulta, Keys.Down)
-            Tecla(Consulta.tdbgArticulos, Keys.Enter)
+            MostrarPresentaciones(Consulta)
 
             Dim Presentaciones = Consulta.tdbgPresentaciones
             Assert.Equal(2, Presentaciones.RowCount)
@@ -56,9 +60,7 @@ Public Class ConArticulosTests
     End Sub
 
     Private Shared Sub MostrarExistencias(ByVal Consulta As lanraVan.frmConArticulos)
-        Consulta.txtConsulta.Text = "aceite"
-        Tecla(Consulta.txtConsulta, Keys.Enter)
-        Tecla(Consulta.tdbgArticulos, Keys.Enter)
+        MostrarPresentaciones(Consulta)
         Tecla(Consulta.tdbgPresentaciones, Keys.Enter)
     End Sub
 
