@@ -161,9 +161,9 @@ Public Class frmConArticulos
                 .DataView = C1.Win.C1TrueDBGrid.DataViewEnum.GroupBy
                 .Columns(1).GroupInfo.Interval = C1.Win.C1TrueDBGrid.GroupIntervalEnum.Def
                 .Columns(1).GroupInfo.ColumnVisible = True
-                .ExpandGroupRow(-1, True)
                 ' Grouping on column 1 forms one group per location value.
                 .GroupedColumns.Add(tdbgExistencias.Columns(1))
+                .ExpandGroupRow(-1, True)
                 .GroupByAreaVisible = False
 
                 ' Sums per group give each location a total for columns 5 to 7.
@@ -188,9 +188,9 @@ Public Class frmConArticulos
             tdbgArticulos.Focus()
         End If
 
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso tdbgPresentaciones.RowCount > 0 Then
             ' The id comes from column 0, which is hidden but still readable through CellText.
-            ' CLng expects numeric text there.
+            ' CLng expects numeric text there, which a cleared or empty grid does not have.
             GetExistencias(CLng(tdbgPresentaciones.Columns(0).CellText(tdbgPresentaciones.Row)))
             If tdbgExistencias.RowCount > 0 Then
                 tdbgExistencias.Focus()

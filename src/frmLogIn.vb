@@ -27,6 +27,7 @@ Public Class frmLogIn
 
         Catch ex As Exception
             MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         Try

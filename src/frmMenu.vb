@@ -81,8 +81,8 @@ Public Class frmMenu
                                 AddHandler mnSitem.Click, AddressOf CustomClick
                                 mnGroupChield.DropDownItems.Add(mnSitem)
                             Loop
+                            drDatos.Close()
                         Next
-                        drDatos.Close()
                 End Select
             Next
 

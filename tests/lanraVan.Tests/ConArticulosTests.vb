@@ -96,6 +96,7 @@ Public Class ConArticulosTests
             Assert.Equal(2, Presentaciones.RowCount)
             Consulta.tdbgArticulos.CurrentCell = Consulta.tdbgArticulos.Rows(1).Cells(1)
             Assert.Equal(0, Presentaciones.RowCount)
+            Tecla(Presentaciones, Keys.Enter)
             Assert.Equal(0, Consulta.tdbgExistencias.RowCount)
         End Using
     End Sub
