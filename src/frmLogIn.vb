@@ -34,18 +34,18 @@ Public Class frmLogIn
 
             valleToCls.Url = valleToWSUrl
             valleToCls.Timeout = 10000
-            Dim dsInsert As Data.DataSet
-            Dim drInsert As Data.IDataReader
+            Dim dsUsuario As Data.DataSet
+            Dim drUsuario As Data.IDataReader
 
 
-            dsInsert = valleToCls.wsGetUsuarios(IdUsuario.Text, Clave.Text, wsSecurityID)
-            drInsert = dsInsert.CreateDataReader(dsInsert.Tables("tblWS"))
+            dsUsuario = valleToCls.wsGetUsuarios(IdUsuario.Text, Clave.Text, wsSecurityID)
+            drUsuario = dsUsuario.CreateDataReader(dsUsuario.Tables("tblWS"))
 
-            drInsert.Read()
+            drUsuario.Read()
             ' A non-empty first column is the service's rejection message; only an empty string
             ' lets the sign-in go on.
-            If drInsert.GetString(0) <> "" Then
-                MsgBox(drInsert.GetString(0), MsgBoxStyle.Information, "Error")
+            If drUsuario.GetString(0) <> "" Then
+                MsgBox(drUsuario.GetString(0), MsgBoxStyle.Information, "Error")
                 Exit Sub
             End If
 
